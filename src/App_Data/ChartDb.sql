@@ -31,3 +31,7 @@ INSERT INTO chartrequest (ptno, vsc_slno, do_code, reqdate) VALUES
   ('OP00000103', '0000000003', 'D003', datetime('now', 'localtime', 'start of day', '+14 hours', '+30 minutes')),
   ('OP00000104', '0000000004', 'D001', datetime('now', 'localtime', 'start of day', '+15 hours', '+30 minutes')),
   ('OP00000105', '0000000005', 'D002', datetime('now', 'localtime', 'start of day', '-1 day', '+14 hours', '+30 minutes'));
+INSERT INTO chartmovement (ptno, vsc_slno, cmc_type, do_code, ou_code, inorout, cmc_checkinslno, cmd_date, cmc_remark, us_code, mh_code, req_oucode, current_oucode) VALUES
+  ('OP00000105', '0000000005', 'D', 'D002', NULL, 'IN', 1, datetime('now', 'localtime', 'start of day', '-1 day', '+16 hours'), '', 'U1', 'HOSP1', 'M01', NULL),
+  ('OP00000105', '0000000005', 'B', NULL, NULL, 'OUT', 1, datetime('now', 'localtime', 'start of day', '-1 day', '+17 hours'), 'for bill', 'U1', 'HOSP1', 'B01', 'M01'),
+  ('OP00000104', '0000000004', 'H', 'D001', 'H01', 'IN', 3, datetime('now', 'localtime', 'start of day', '+16 hours'), '', 'U1', 'HOSP1', 'M01', NULL);
