@@ -93,6 +93,7 @@ Public Class PageTests
         For Each type As KeyValuePair(Of String, String) In expected
             _page.PostBack("btnload", "Repeaterchkinlist$ctl01$Opttype", type.Key, "hdnchkouttype", "0")
             Assert.Equal(type.Value, _page.Options("Repeaterchkinlist$ctl01$optcheckinto"))
+            Assert.DoesNotContain("Rptrpatientlist$ctl01", _page.Html)
         Next
     End Sub
 
@@ -112,8 +113,7 @@ Public Class PageTests
     <Fact>
     Public Sub SavesMoveTheChartThroughTheLists()
         ShowPatient("optChartout", "op102")
-        _page.PostBack("btnload", "Rptrpatientlist$ctl01$Optto", "D", "hdnchkouttype", "0")
-        SaveRow("Rptrpatientlist", "Rptrpatientlist$ctl01$Optto", "D", "Rptrpatientlist$ctl01$optcheckinto", "D002")
+        SaveRow("Rptrpatientlist", "Rptrpatientlist$ctl01$Optto", "A")
         Assert.Contains("ShowSuccess('Info','Successfully Checked IN')", _page.Html)
         ShowPatient("optChkin", "op102")
         Assert.Equal("OP00000102", _page.Patients("Repeaterchkinlist"))
