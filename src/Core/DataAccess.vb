@@ -10,9 +10,8 @@ Namespace Cylaza.Mediware.CAS.Core
         Private Shared ReadOnly _createLock As New Object
 
         Public Shared Function ExpandDataDirectory(ByVal path As String) As String
-            Dim dataDir As String = CStr(AppDomain.CurrentDomain.GetData("DataDirectory"))
-            If dataDir = "" Then dataDir = System.IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "App_Data")
-            Return path.Replace("|DataDirectory|", dataDir.TrimEnd("/"c, "\"c) & "/")
+            ' ASP.NET points DataDirectory at App_Data; the tests point it at a folder of their own.
+            Return path.Replace("|DataDirectory|", CStr(AppDomain.CurrentDomain.GetData("DataDirectory")).TrimEnd("/"c, "\"c) & "/")
         End Function
 
         Public Shared Function OpenConnection() As SqliteConnection

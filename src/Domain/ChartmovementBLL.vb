@@ -89,7 +89,7 @@ Namespace Cylaza.Mediware.CAS.Domain
             SaveMovements(list, user, Nothing, hospital)
         End Sub
 
-        ' Moves the charts IN or OUT (inorout), each on its own trail.
+        ' Moves the charts IN or OUT (inorout), each continuing the trail of its DTO's checkinslno.
         Public Sub SaveCheckOut(ByVal list As List(Of ChartmovementDto), ByVal user As String, ByVal inorout As String, ByVal hospital As String)
             SaveMovements(list, user, inorout, hospital)
         End Sub
