@@ -226,8 +226,8 @@ Partial Class MRD_CheckInOutList
                 optcheckinto.DataBind()
                 optcheckinto.DataTextField = ""
                 optcheckinto.DataValueField = ""
-                optcheckinto.Items.Insert(0, New System.Web.UI.WebControls.ListItem("--Select--", "0"))
                 optcheckinto.Items.Clear()
+                optcheckinto.Items.Insert(0, New System.Web.UI.WebControls.ListItem("--Select--", "0"))
             End If
 
             Return True
@@ -354,6 +354,7 @@ Partial Class MRD_CheckInOutList
             End If
             Return True
         Catch ex As Exception
+            _genFun.AddToLogFile("Method : " & System.Reflection.MethodBase.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function

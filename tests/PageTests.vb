@@ -112,11 +112,14 @@ Public Class PageTests
 
     <Fact>
     Public Sub SavesMoveTheChartThroughTheLists()
+        Const Name As String = "Ravi Kumar &lt;Jr&gt;"
         ShowPatient("optChartout", "op102")
+        Assert.Contains(Name, _page.Html)
         SaveRow("Rptrpatientlist", "Rptrpatientlist$ctl01$Optto", "A")
         Assert.Contains("ShowSuccess('Info','Successfully Checked IN')", _page.Html)
         ShowPatient("optChkin", "op102")
         Assert.Equal("OP00000102", _page.Patients("Repeaterchkinlist"))
+        Assert.Contains(Name, _page.Html)
 
         _page.PostBack("btnload", "Repeaterchkinlist$ctl01$Opttype", "G", "hdnchkouttype", "0")
         SaveRow("Repeaterchkinlist", "Repeaterchkinlist$ctl01$Opttype", "G", "Repeaterchkinlist$ctl01$optcheckinto", "O01")
@@ -124,6 +127,7 @@ Public Class PageTests
         ShowPatient("optChkout", "op102")
         Assert.Equal("OP00000102", _page.Patients("Rptrcheckout"))
         Assert.Contains("Ward 1", _page.Html)
+        Assert.Contains(Name, _page.Html)
 
         SaveRow("Rptrcheckout", "Rptrcheckout$ctl01$optcheckinto", "M02")
         Assert.Contains("ShowSuccess(", _page.Html)

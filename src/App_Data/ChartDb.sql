@@ -15,7 +15,7 @@ INSERT INTO outlet VALUES ('M01', 'Main MRD', 'M'), ('M02', 'OP MRD', 'M'), ('H0
 INSERT INTO doctor VALUES ('D001', 'Dr. Anand Rao', 'Y', 'H01'), ('D002', 'Dr. Bina Shah', 'Y', 'H02'), ('D003', 'Dr. Carl Mendes', 'Y', 'M01'), ('D004', 'Dr. Dev Iyer', 'N', 'H01');
 INSERT INTO outletmap VALUES ('H01', 'D001', 'M01'), ('H02', 'D002', 'M02'), ('H01', 'D003', 'M01');
 INSERT INTO pharmacy VALUES ('P01', 'Main Pharmacy'), ('P02', 'OP Pharmacy');
-INSERT INTO patient VALUES ('OP00000101', 'Asha Menon', 'VI', 'Y'), ('OP00000102', 'Ravi Kumar', '', 'N'), ('OP00000103', 'Meera Das', 'VV', 'N'),
+INSERT INTO patient VALUES ('OP00000101', 'Asha Menon', 'VI', 'Y'), ('OP00000102', 'Ravi Kumar <Jr>', '', 'N'), ('OP00000103', 'Meera Das', 'VV', 'N'),
   ('OP00000104', 'John Paul', '', 'Y'), ('OP00000105', 'Fatima Noor', '', 'N');
 INSERT INTO visit VALUES
   ('0000000001', 'OP00000101', datetime('now', 'localtime', 'start of day', '+8 hours'), 'D001', 'Morning', 'BK00000001', 'R', 'N'),
