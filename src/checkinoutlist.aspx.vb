@@ -135,9 +135,7 @@ Partial Class MRD_CheckInOutList
                         optcheckinto.DataValueField = "ou_code"
                         optcheckinto.DataBind()
                     Next
-                    Dim tempHeadForOptCheckInto As Control
-                    tempHeadForOptCheckInto = Rptrcheckout.Controls(0).Controls(0)
-                    headoptcheckinto = TryCast(tempHeadForOptCheckInto.FindControl("optcheckinhead"), HtmlControls.HtmlSelect)
+                    headoptcheckinto = TryCast(Rptrcheckout.Controls(0).Controls(0).FindControl("optcheckinhead"), HtmlControls.HtmlSelect)
                     headoptcheckinto.DataSource = checkIndt
                     headoptcheckinto.DataTextField = "ouc_desc"
                     headoptcheckinto.DataValueField = "ou_code"
@@ -150,9 +148,7 @@ Partial Class MRD_CheckInOutList
                         optcheckinto.DataValueField = "ou_code"
                         optcheckinto.DataBind()
                     Next
-                    Dim tempHeadForOptCheckInto As Control
-                    tempHeadForOptCheckInto = Rptrpatientlist.Controls(0).Controls(0)
-                    headoptcheckinto = TryCast(tempHeadForOptCheckInto.FindControl("optcheckinhead"), HtmlControls.HtmlSelect)
+                    headoptcheckinto = TryCast(Rptrpatientlist.Controls(0).Controls(0).FindControl("optcheckinhead"), HtmlControls.HtmlSelect)
                     headoptcheckinto.DataSource = checkIndt
                     headoptcheckinto.DataTextField = "ouc_desc"
                     headoptcheckinto.DataValueField = "ou_code"
