@@ -363,10 +363,10 @@ Partial Class MRD_CheckInOutList
             Dim opttoRpt As HtmlControls.HtmlSelect = CType(Rptrpatientlist.Items(Integer.Parse(hdnchkouttype.Value)).FindControl("Optto"), HtmlControls.HtmlSelect)
             Dim optcheckinto As HtmlControls.HtmlSelect = CType(Rptrpatientlist.Items(Integer.Parse(hdnchkouttype.Value)).FindControl("optcheckinto"), HtmlControls.HtmlSelect)
             Dim ptno As HtmlControls.HtmlInputHidden = CType(Rptrpatientlist.Items(Integer.Parse(hdnchkouttype.Value)).FindControl("hdnptno"), HtmlControls.HtmlInputHidden)
-            Dim visitdtDtHD As HtmlControls.HtmlInputHidden = CType(Rptrpatientlist.Items(Integer.Parse(hdnchkouttype.Value)).FindControl("hdnvisitdate"), HtmlControls.HtmlInputHidden)
+            Dim hdnvisitdate As HtmlControls.HtmlInputHidden = CType(Rptrpatientlist.Items(Integer.Parse(hdnchkouttype.Value)).FindControl("hdnvisitdate"), HtmlControls.HtmlInputHidden)
             Dim visitDate As Date
-            If visitdtDtHD.Value <> "" Then
-                _genFun.ConvertToDate(CDate(visitdtDtHD.Value).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), visitDate, "dd/MM/yyyy")
+            If hdnvisitdate.Value <> "" Then
+                _genFun.ConvertToDate(CDate(hdnvisitdate.Value).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture), visitDate, "dd/MM/yyyy")
             End If
             If opttoRpt.Value <> "0" Then
 
@@ -548,10 +548,10 @@ Partial Class MRD_CheckInOutList
                             If CType(Rptrpatientlist.Items(i).FindControl("optcheckinto"), HtmlControls.HtmlSelect).Value <> "0" Then
                                 ' also for helpdesk
                                 Dim values As String() = CType(Rptrpatientlist.Items(i).FindControl("optcheckinto"), HtmlControls.HtmlSelect).Value.Split(New Char() {"|"c})
-                                Dim doctorIdDt As String = values(0)
-                                Dim outletIdFd As String = values(1)
-                                chartoutdto.Movetooucode = outletIdFd
-                                chartoutdto.docode = doctorIdDt
+                                Dim doctorId As String = values(0)
+                                Dim outletId As String = values(1)
+                                chartoutdto.Movetooucode = outletId
+                                chartoutdto.docode = doctorId
                             Else
 
                                 chartoutdto.Movetooucode = CType(Rptrpatientlist.Items(i).FindControl("optcheckinto"), HtmlControls.HtmlSelect).Value
